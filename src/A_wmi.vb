@@ -235,6 +235,11 @@ Wmierror:
         If n1 = n2 Mod 6 Then Return False Else Return True
     End Function
 
+    Public Function MlCal2009(s17 As Integer, s7 As Integer, d9 As Integer, d11 As Integer, d15 As Integer, d17 As Integer) As Boolean
+        ' One more check digit: True rejects.
+        Return s17 <> (s7 + d9 + d11 + d15 + d17) Mod 10
+    End Function
+
     Public Function wakuwaku1(D1 As String, D2 As String, d3 As String) As Boolean
         Dim D%(20), S%(20), ZFG1%, KETAS1%, KOD1%(20), Y$(22)
         Dim J1 As Short
