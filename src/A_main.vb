@@ -149,10 +149,14 @@ Module A_main
         Dim exe As String = Path.GetFileName(Environment.GetCommandLineArgs()(0))
         For Each p As Process In Process.GetProcesses()
             Dim cmd As String = "/proc/" & p.Id & "/cmdline"
-            If p.Id <> self.Id AndAlso (p.ProcessName = self.ProcessName OrElse
-                (File.Exists(cmd) AndAlso File.ReadAllText(cmd).Split(ChrW(0)).Any(Function(a) Path.GetFileName(a) = exe))) Then
-                Return True
-            End If
+            Try
+                If p.Id <> self.Id AndAlso (p.ProcessName = self.ProcessName OrElse
+                    (File.Exists(cmd) AndAlso File.ReadAllText(cmd).Split(ChrW(0)).Any(Function(a) Path.GetFileName(a) = exe))) Then
+                    Return True
+                End If
+            Catch ex As Exception
+                ' The process ended while the list was read.
+            End Try
         Next
         Return False
     End Function

@@ -45,6 +45,7 @@ Public Class SltHyo
             If W_no = 99 Then
                 Gamset_TXT()
                 LMTcnt = 0
+                Me.LmtTM.Enabled = True
                 Exit Sub
             End If
 
@@ -71,7 +72,7 @@ Public Class SltHyo
         c = A_main.GAM_H / A_main.GAM_W
 
         If A_main.KEY説明 Then
-            b = a / 5
+            b = Sltmain.BOT1.Font.Size / 5
             Me.LB2.Font = New Font(Me.LB2.Font.Name, b, Me.LB2.Font.Style)
             Me.LB2.Visible = True
             Me.LB2.ForeColor = ColorTranslator.FromWin32(A_main.アタリ文字色)

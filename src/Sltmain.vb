@@ -2541,6 +2541,7 @@ NextFor:
         ' rather than from memory.
         RndRelRead_MAIN()
         本数確認()
+        HonEnd = CHECK_END("")
         If HonEnd = True Then
             Exit Sub
         End If
