@@ -261,4 +261,51 @@ Module A_main
         FileClose(fno)
     End Sub
 
+    ''' <summary>
+    ''' Resets the draw state: no prizes drawn, and each chance set to stock over total, e.g. HONSUU
+    ''' 5 of ZENSUU 200 gives 0.025. The user table and the log are cleared too. With ZENSUU 0 the
+    ''' old chances stay.
+    ''' </summary>
+    Public Sub RndDataInit()    '乱数確率記録
+        Dim lpcnt As Integer        'ループカウンタ
+        For lpcnt = 0 To 15
+            ATASUU(lpcnt) = 0
+            If ZENSUU >= 1 Then
+                KAK_P1(lpcnt) = HONSUU(lpcnt) / ZENSUU
+            End If
+
+        Next
+        KAK_OUT2 = 0
+        If ZENSUU >= 1 Then
+            KAK_OUT3 = KAK_OUT1 / ZENSUU
+        End If
+        残本数 = ZENSUU
+
+        RndSetWrite()
+        For lpcnt = 0 To 15
+            KAK_P2(lpcnt) = 0
+        Next
+        KakDft1 = 0
+        KaKuse1 = 0
+        UsrRndWrite()
+        LogClr()
+    End Sub
+    Public Sub LogClr()
+        Dim fleno As Integer        'ナンバーテキスト
+        On Error GoTo LogErr
+        Dim LogErr1 As Long
+        fleno = FreeFile()
+        FileClose(fleno)
+        ' Opening the log for Output empties it.
+        FileOpen(fleno, LogFlName, OpenMode.Output)
+        FileClose(fleno)
+
+        File.Delete(CStr(fleno))
+        Exit Sub
+LogErr:
+
+        FileClose(fleno)
+        LogErr1 = MsgBox("ﾛｸﾞのｸﾘｱができません！", vbExclamation, "log clear")
+    End Sub
+
 End Module
