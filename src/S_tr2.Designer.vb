@@ -4,13 +4,53 @@ Partial Class S_tr2
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.LB1 = New System.Windows.Forms.Label()
+        Me.LST1 = New System.Windows.Forms.ListBox()
+        Me.CmdUpd = New System.Windows.Forms.Button()
         Me.SuspendLayout()
-        Me.ClientSize = New System.Drawing.Size(400, 300)
+        '
+        'LB1
+        '
+        Me.LB1.AutoSize = True
+        Me.LB1.Location = New System.Drawing.Point(15, 12)
+        Me.LB1.Name = "LB1"
+        Me.LB1.TabIndex = 0
+        Me.LB1.Text = "残りの抽選を試します。ファイルは変わりません。"
+        '
+        'LST1
+        '
+        Me.LST1.Location = New System.Drawing.Point(15, 38)
+        Me.LST1.Name = "LST1"
+        Me.LST1.Size = New System.Drawing.Size(520, 290)
+        Me.LST1.TabIndex = 1
+        Me.LST1.HorizontalScrollbar = True
+        '
+        'CmdUpd
+        '
+        Me.CmdUpd.Location = New System.Drawing.Point(435, 340)
+        Me.CmdUpd.Name = "CmdUpd"
+        Me.CmdUpd.Size = New System.Drawing.Size(100, 32)
+        Me.CmdUpd.TabIndex = 2
+        Me.CmdUpd.Text = "実行(&S)"
+        '
+        'S_tr2
+        '
+        Me.AcceptButton = Me.CmdUpd
+        Me.ClientSize = New System.Drawing.Size(550, 385)
+        Me.Controls.Add(Me.LB1)
+        Me.Controls.Add(Me.LST1)
+        Me.Controls.Add(Me.CmdUpd)
+        Me.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "S_tr2"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "ツール－シミュレーション"
         Me.ResumeLayout(False)
+        Me.PerformLayout()
     End Sub
+    Friend WithEvents LB1 As System.Windows.Forms.Label
+    Friend WithEvents LST1 As System.Windows.Forms.ListBox
+    Friend WithEvents CmdUpd As System.Windows.Forms.Button
 End Class

@@ -2680,7 +2680,7 @@ NextFor:
     ''' and anything above the total is a miss. The winning symbol's ATASUU goes up by one, and its
     ''' chances drop to 0 once its stock is used up.
     ''' </summary>
-    Private Sub 確率調整()
+    Friend Sub 確率調整()
         Dim LP_CNT As Integer        'ループカウンタ
         Dim KAK_VAL As Single       '確率計算値
         Dim nowSec As Long
@@ -2911,7 +2911,7 @@ NextFor:
     ''' ZENSUU 100 with 30 draws done, and a prize with HONSUU 10 and ATASUU 4, gives 6 / 70, about
     ''' 0.086.
     ''' </summary>
-    Private Sub 確率変更計算()
+    Friend Sub 確率変更計算()
         Dim ATATOT As Long
         Dim lpcnt As Integer
         For lpcnt = 0 To Drm_suu - 1
