@@ -77,6 +77,13 @@ Module A_main
     Public WakuCol(8) As Integer
     Public SpKakuRL(8) As Integer
 
+    ''' <summary>The name of result n (0-based as TONMX and AtaGam count): symbols 1-16, then the two misses.</summary>
+    Public Function WinName(n As Integer) As String
+        If n = 16 Then Return "リーチはずれ"
+        If n = 17 Then Return "ハズレ"
+        Return "図柄" & (n + 1)
+    End Function
+
     Private Function AppFile(name As String) As String
         Return Path.Combine(My.Application.Info.DirectoryPath, name)
     End Function

@@ -45,8 +45,11 @@ Module A_uty
     ''' ends the whole process on a missing file.
     ''' </summary>
     Public Sub SndGO(n As Integer)
-        If Not 音使用 Then Exit Sub
-        Dim name As String = SndFile(n)
+        If 音使用 Then SndPlay(SndFile(n))
+    End Sub
+
+    ''' <summary>Plays a sound file; a missing or empty one plays nothing.</summary>
+    Public Sub SndPlay(name As String)
         If String.IsNullOrEmpty(name) OrElse Not File.Exists(name) OrElse New FileInfo(name).Length = 0 Then Exit Sub
         SndSTP()
         Player = New Media.SoundPlayer(name)
