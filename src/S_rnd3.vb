@@ -31,7 +31,9 @@ Public Class S_rnd3
     Private Sub S_rnd3_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If A_main.DrmSizeCHG = False Then Exit Sub
         A_main.DrmSizeCHG = False
-        If ReelUpd() Then Me.Close()
+        ' Closed from the message loop: a form closed inside Shown is disposed before its modal
+        ' loop has begun.
+        If ReelUpd() Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
 
     Private Sub LST_Set(ByVal sel As Integer)

@@ -145,10 +145,10 @@ Public Class SltDrmSp
                 Dim iRet As Long = MsgBox("自動設定を中止します！", MsgBoxStyle.Information, "中断")
 
             End If
-            ' The spin loops check FcEnd on every tick and leave at once. It must be set before
-            ' Close, because a loop may still be running under Application.DoEvents.
+            ' The spin loops check FcEnd on every tick and leave at once, and DRM_Start then
+            ' closes the form; a Close here would be followed by the loops' DoEvents, which under
+            ' Mono dispose of the form inside its modal loop and leave that loop waiting for ever.
             FcEnd = True
-            Me.Close()
             Exit Sub
         End If
     End Sub
@@ -503,7 +503,7 @@ Public Class SltDrmSp
             DRMG(num).Width = DRM_W
             DRMG(num).BackgroundImageLayout = ImageLayout.Stretch
         Next
-        MongImg = New Bitmap(Image.FromFile(My.Application.Info.DirectoryPath + "\drmwork.bmp"))
+        MongImg = New Bitmap(Image.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, "drmwork.bmp")))
 
         DRMG(0).Image = MongImg
         DRMG(1).Image = MongImg
@@ -1452,13 +1452,13 @@ EROEND:
         Do
             BOTHYO("加速")
             DRM_Start()
-            Application.DoEvents()
             If RollOk Then
                 Exit Sub
             End If
             If FcEnd Then
                 Exit Sub
             End If
+            Application.DoEvents()
         Loop
     End Sub
 

@@ -197,9 +197,10 @@ Public Class Sltmain
                 tyuiHyo = MsgBox("強制終了しますか？", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "確認")
                 If tyuiHyo = vbYes Then
                     ' FcEnd is checked by every spin loop and by DRM_Stop, so the draw ends
-                    ' without saving.
+                    ' without saving, and DRM_Start then closes the form. Closing here instead
+                    ' lets the loops' DoEvents dispose of the form inside its modal loop, which
+                    ' Mono then never leaves.
                     FcEnd = True
-                    Me.Close()
                 End If
             End If
         End If
