@@ -2,11 +2,12 @@ Public Class Sltmenu
 
     ''' <summary>
     ''' Every menu handler that opens a dialog turns TM1 off first, and this turns it back on when
-    ''' the menu regains focus, so the clock resumes after each dialog closes.
+    ''' the menu regains focus, so the clock resumes after each dialog closes. Mono raises no
+    ''' Activated when a dialog closes, but it disables and enables the menu around it.
     ''' </summary>
-    Private Sub Sltmenu_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Sltmenu_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.EnabledChanged
         'タイマースタート
-        TM1.Enabled = True
+        TM1.Enabled = Me.Enabled
 
     End Sub
 

@@ -16,9 +16,13 @@ Public Class StartTests
             Assert.True(File.Exists(AppPath(name)), name)
         Next
 
-        ' The next start: the menu loads with no first-run step, in the trial mode.
-        見出文字 = "" : 停止時間 = 0 : ZENSUU = 0
-        Dim menu As New Sltmenu()
+        ' The next start, as the program makes it: the menu loads with no first-run step, in the
+        ' trial mode.
+        見出文字 = "" : 停止時間 = 0 : ZENSUU = 0 : uxux5 = ""
+        Dim app As New SLLOTL.My.MyApplication()
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(SLLOTL.My.MyApplication).GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
+        Dim menu As Sltmenu = CType(app.GetType().GetProperty("MainForm", flags).GetValue(app), Sltmenu)
         menu.Show()
         Application.DoEvents()
         Assert.False(初回登録)
