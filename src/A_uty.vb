@@ -6,6 +6,7 @@ Imports System.IO
 ''' </summary>
 Module A_uty
 
+    Public ReadOnly SndName() As String = {"回転", "ドラム停止", "リーチ", "ハズレ", "当たり", "図柄1の当たり"}
     Private CursorCount As Integer
     Private Player As Media.SoundPlayer
 

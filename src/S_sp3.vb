@@ -1,7 +1,6 @@
 ''' <summary>当落音: the sound file of each event that SndGO plays, each with 試聴.</summary>
 Public Class S_sp3
 
-    Private ReadOnly SndNam() As String = {"回転", "ドラム停止", "リーチ", "ハズレ", "当たり", "図柄1の当たり"}
     Private Snd(5) As String
 
     Private Sub S_sp3_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
@@ -21,7 +20,7 @@ Public Class S_sp3
     End Sub
 
     Private Sub LST_Set(ByVal idx As Integer)
-        LST1.Items(idx) = idx & " " & SndNam(idx) & " : " & Snd(idx)
+        LST1.Items(idx) = idx & " " & A_uty.SndName(idx) & " : " & Snd(idx)
     End Sub
 
     ''' <summary>Sets (or with "" clears) the sound of the selected event.</summary>
