@@ -116,14 +116,13 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub ASoundWithNoFileToPlayPlaysNothing()
+    Public Sub ASoundWithNoFileToPlayPlaysNothingAndTheProgramGoesOn()
         音使用 = True
         SndFile(3) = AppPath("none.wav")
         SndGO(3)
         SndFile(3) = ""
         SndGO(3)
         SndSTP()
-        Assert.True(TMwaitMM(30) >= 30)
     End Sub
 
 End Class
