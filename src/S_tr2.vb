@@ -24,6 +24,7 @@ Public Class S_tr2
         A_kankyou.KanReadA()
         A_main.RndSetRead()
         A_main.UsrRndRead()
+        draw.RndRelRead_MAIN()
         first = A_main.ZENSUU - A_main.残本数
         For i As Integer = 0 To 16
             hits(i) = New List(Of Long)

@@ -3019,7 +3019,7 @@ FILE_ERR:
         End
     End Sub
 
-    Private Sub RndRelRead_MAIN()
+    Friend Sub RndRelRead_MAIN()
         Dim cnt1 As Integer
         Dim NumberText As Integer        'ナンバーテキスト
         Dim lpcnt As Integer        'ループカウンタ

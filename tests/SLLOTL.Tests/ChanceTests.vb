@@ -32,6 +32,23 @@ Public Class ChanceTests
     End Sub
 
     <Fact>
+    Public Sub TheDryRunGivesNoPrizeToASymbolAlreadyDrawnOutWhateverTheUserTableSays()
+        StockOf(1, 2, 3)
+        ATASUU(0) = 1 : KAK_P1(0) = 0 : 残本数 = 9
+        RndSetWrite()
+        KAK_P2(0) = 1 : KaKuse1 = True
+        UsrRndWrite()
+        Dim form As New S_tr2()
+        form.SimRun()
+        Dim lines As String() = form.LST1.Items.Cast(Of String)().ToArray()
+        form.Dispose()
+        Assert.Equal("図柄1 : 0 本  ", lines(0))
+        Assert.StartsWith("図柄2 : 2 本", lines(1))
+        Assert.StartsWith("図柄3 : 3 本", lines(2))
+        Assert.Equal("ハズレ : 4 本", lines(8))
+    End Sub
+
+    <Fact>
     Public Sub TheUserTableIsStoredAndRefusedOverOne()
         StockOf(1, 2, 3)
         Dim form As New S_rnd2()
