@@ -858,7 +858,7 @@ EROEND:
             Else
                 ' The fastest level is still too slow, so the search stops here.
                 Dim iRet4 As Long = MsgBox("自動設定できませんでした！" & vbCrLf & "設定2-ドラムスピードでマニュアルで設定してください。", MsgBoxStyle.Information, "自動設定の範囲外")
-                Me.Close()
+                FcEnd = True
                 Exit Sub
             End If
         End If
@@ -877,7 +877,7 @@ EROEND:
                 End If
             Else
                 Dim iRet4 As Long = MsgBox("自動設定できませんでした。" & vbCrLf & "設定２－ドラムサイズ・位置/設定２－ドラムスピードで" & vbCrLf & "マニュアルで設定してください。", MsgBoxStyle.Information, "自動設定の範囲外")
-                Me.Close()
+                FcEnd = True
             End If
         End If
         ' This only holds when no level change was made. After a change RollOk stays False, and
@@ -1286,7 +1286,10 @@ EROEND:
                 Dim iRet4 As Long = TMwaitMM(2000)
             End If
 
-            Me.Close()
+            ' After a level change RollOk stays False and MainRoll measures again on this screen,
+            ' so it closes only after the last run; a Close followed by more runs' DoEvents would
+            ' dispose of it under Mono while they still use it.
+            If RollOk Then Me.Close()
 
         End If
     End Sub
@@ -1445,8 +1448,8 @@ EROEND:
     End Sub
 
     ''' <summary>
-    ''' Repeats runs until a level is accepted (RollOk) or the user aborts (FcEnd). DoEvents lets
-    ''' Escape be handled between runs.
+    ''' Repeats runs until a level is accepted (RollOk), or the user aborts or no level is left
+    ''' (FcEnd). DoEvents lets Escape be handled between runs.
     ''' </summary>
     Private Sub MainRoll()
         Do

@@ -54,4 +54,35 @@ Public Class DrumTests
         File.Delete(AppPath("KANKYOUH.REC"))
     End Sub
 
+    <Fact>
+    Public Sub AutoSettingMeasuresAgainOnTheOpenScreenAfterALevelChange()
+        File.Delete(AppPath("KANKYOUH.REC"))
+        Using reel As New Bitmap(100, 1000)
+            reel.Save(AppPath("drmwork.bmp"), Imaging.ImageFormat.Bmp)
+        End Using
+        DrmTstMode = 1
+        Dim measure As New SltDrmSp()
+        Dim openAtRun2 As Boolean
+        Dim watch As New Timer() With {.Interval = 20}
+        ' The second run is stopped as Escape stops it, so no message is left waiting.
+        AddHandler watch.Tick, Sub()
+                                   If CShort(Field(measure, "RollChkCnt")) < 2 Then Exit Sub
+                                   watch.Stop()
+                                   openAtRun2 = Not measure.IsDisposed
+                                   measure.GetType().GetField("FcEnd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(measure, True)
+                               End Sub
+        watch.Start()
+        measure.Show()
+        ' A first run this slow is out of band, so the level changes and another run follows.
+        CType(Field(measure, "RollWait"), Short())(5) = 60
+        Dim deadline As Date = Now.AddSeconds(60)
+        Do While Not measure.IsDisposed AndAlso Now < deadline
+            Application.DoEvents() : Threading.Thread.Sleep(10)
+        Loop
+        watch.Dispose()
+        Assert.True(openAtRun2)
+        Assert.True(measure.IsDisposed)
+        File.Delete(AppPath("KANKYOUH.REC"))
+    End Sub
+
 End Class
