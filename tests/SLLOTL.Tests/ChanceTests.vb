@@ -11,14 +11,18 @@ Public Class ChanceTests
         RndDataInit()
     End Sub
 
+    Private Function SimLines() As String()
+        Dim form As New S_tr2()
+        form.SimRun()
+        SimLines = form.LST1.Items.Cast(Of String)().ToArray()
+        form.Dispose()
+    End Function
+
     <Fact>
     Public Sub TheDryRunDrawsTheWholeStockAndWritesNoFile()
         StockOf(1, 2, 3)
         Dim before As String = File.ReadAllText(AppPath("KAKURND1.REC")) & File.ReadAllText(AppPath("USRRND1.REC"))
-        Dim form As New S_tr2()
-        form.SimRun()
-        Dim lines As String() = form.LST1.Items.Cast(Of String)().ToArray()
-        form.Dispose()
+        Dim lines As String() = SimLines()
         Assert.StartsWith("図柄1 : 1 本", lines(0))
         Assert.StartsWith("図柄2 : 2 本", lines(1))
         Assert.StartsWith("図柄3 : 3 本", lines(2))
@@ -38,10 +42,7 @@ Public Class ChanceTests
         RndSetWrite()
         KAK_P2(0) = 1 : KaKuse1 = True
         UsrRndWrite()
-        Dim form As New S_tr2()
-        form.SimRun()
-        Dim lines As String() = form.LST1.Items.Cast(Of String)().ToArray()
-        form.Dispose()
+        Dim lines As String() = SimLines()
         Assert.Equal("図柄1 : 0 本  ", lines(0))
         Assert.StartsWith("図柄2 : 2 本", lines(1))
         Assert.StartsWith("図柄3 : 3 本", lines(2))
