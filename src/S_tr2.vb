@@ -22,8 +22,8 @@ Public Class S_tr2
         Dim hits(16) As List(Of Long)
         Dim first As Long
         A_kankyou.KanReadA()
-        A_main.RndSetRead()
         A_main.UsrRndRead()
+        ' The stored data as the draw takes it: a prize drawn out gets chance 0.
         draw.RndRelRead_MAIN()
         first = A_main.ZENSUU - A_main.残本数
         For i As Integer = 0 To 16
