@@ -56,6 +56,7 @@ Public Class DrumTests
 
     <Fact>
     Public Sub AutoSettingMeasuresAgainOnTheOpenScreenAfterALevelChange()
+        RndSetInit() : RndSetWrite()
         File.Delete(AppPath("KANKYOUH.REC"))
         Using reel As New Bitmap(100, 1000)
             reel.Save(AppPath("drmwork.bmp"), Imaging.ImageFormat.Bmp)
