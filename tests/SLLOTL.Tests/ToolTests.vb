@@ -44,6 +44,9 @@ Public Class ToolTests
         Assert.False(KaKuse1)
         Assert.Equal(0L, New FileInfo(LogFlName).Length)
         Assert.Equal(kanri, File.ReadAllBytes(AppPath("KANRI.REC")))
+        ' Left in place, this code (equal to DemSet) would send a later screen's KanriRead into
+        ' wakuwaku2, which stops on uxux5 being Nothing.
+        File.Delete(AppPath("KANRI.REC"))
     End Sub
 
 End Class
