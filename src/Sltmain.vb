@@ -552,10 +552,16 @@ NextSub1:
             DRMG(cntDRMG).BackgroundImageLayout = ImageLayout.Stretch
         Next
         FS = New FileStream(My.Application.Info.DirectoryPath & "\drmwork.bmp", FileMode.Open)
-        DRMG(0).Image = Image.FromStream(FS)
-        DRMG(1).Image = Image.FromStream(FS)
-        DRMG(2).Image = Image.FromStream(FS)
-        FS.Close()
+        ' The file is decoded once, and each drum gets its own copy, so the stream can be closed.
+        Try
+            Pic1 = Image.FromStream(FS)
+            DRMG(0).Image = New Bitmap(Pic1)
+            DRMG(1).Image = New Bitmap(Pic1)
+            DRMG(2).Image = New Bitmap(Pic1)
+            Pic1.Dispose()
+        Finally
+            FS.Close()
+        End Try
         DRMG(0).Top = 0
         DRMG(1).Top = 0
         DRMG(2).Top = 0
