@@ -1254,7 +1254,9 @@ EROEND:
             DRMSTP3 = False
             WaitCnt = 0
 
-            If DrmTstMode = 0 Or DrmTstMode = 1 Then
+            ' Only an accepted level (RollOk) is stored. A changed level is measured by the next
+            ' run first, so a search that Escape or 範囲外 ends leaves the stored level as it was.
+            If (DrmTstMode = 0 Or DrmTstMode = 1) And RollOk Then
                 ' The stored record is read first, so its other fields keep their current values
                 ' when KanSetH writes it back.
                 KanReadH()
@@ -1267,7 +1269,7 @@ EROEND:
                 最高速度3 = 1.3 * TopSp(RollLV)
                 KanSetH()
             End If
-            If DrmTstMode = 1 Then
+            If DrmTstMode = 1 And RollOk Then
 
                 ' The same values are copied into the S_spa fields so that the settings screen
                 ' shows them.

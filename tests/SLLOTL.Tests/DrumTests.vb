@@ -44,6 +44,7 @@ Public Class DrumTests
         measure.GetType().GetField("RollLV", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(measure, CShort(3))
         CType(Field(measure, "RollWait"), Short())(3) = 9
         CType(Field(measure, "TopSp"), Short())(3) = 28
+        measure.GetType().GetField("RollOk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(measure, True)
         CallPrivate(measure, "DRM_Stop")
         回転間隔1 = 0 : 最高速度3 = 0
         KanReadH()
@@ -83,6 +84,8 @@ Public Class DrumTests
         watch.Dispose()
         Assert.True(openAtRun2)
         Assert.True(measure.IsDisposed)
+        ' Stopped before the changed level was measured, so no level is stored.
+        Assert.False(File.Exists(AppPath("KANKYOUH.REC")))
         File.Delete(AppPath("KANKYOUH.REC"))
     End Sub
 
