@@ -128,7 +128,7 @@ Public Class S_sp9
         LB8.Height = LB7.Height
         '---------------------------
         '単位
-        LB9.Top = PIC1.Top + (PIC1.Height - PIC1.Height / 12)
+        LB9.Top = PIC1.Height - PIC1.Height / 12
         LB105.Text = "(設定範囲 64-" & Nmax & ")"
         If A_main.表題表示 = True Then
             LB7.Visible = True
@@ -171,6 +171,7 @@ Public Class S_sp9
 
         Dim My_Brush As System.Drawing.SolidBrush = New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromWin32(A_main.抽選背景色))  '抽選中背景色A-D共通（80）
         e.Graphics.FillRectangle(My_Brush, 0, 0, PIC1.Width, PIC1.Height)
+        My_Brush.Dispose()
 
         Dim Drm_line As Pen = New Pen(System.Drawing.ColorTranslator.FromWin32(A_main.ドラム枠色))
         Drm_line.Width = 1
@@ -193,9 +194,10 @@ Public Class S_sp9
         Else
             OPA2.Checked = True
         End If
-        ' Set before NUM1.Value so that NUM1_ValueChanged recentres the drums.
+        ' Set before NUM1.Value so that NUM1_ValueChanged recentres the drums. A size stored on a
+        ' larger screen is brought down to this screen's maximum.
         A_main.DrmPlaceA = True
-        NUM1.Value = A_main.DrmSizeValue
+        NUM1.Value = Math.Min(A_main.DrmSizeValue, Nmax)
 
         If A_main.DrmSizeA = True Then
             ' Also needed when the value did not change, since ValueChanged then does not fire.

@@ -17,6 +17,10 @@ Public Class DrumTests
         size.NUM1.Value = 200
         CallPrivate(size, "up_data")
         KanSetG()
+        ' A size stored on a larger screen opens at this screen's maximum.
+        DrmSizeValue = 5000
+        CallPrivate(size, "DL_DATA")
+        Assert.Equal(size.NUM1.Maximum, size.NUM1.Value)
         size.Close()
         Dim speed As New S_spa()
         speed.Show()
