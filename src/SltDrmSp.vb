@@ -390,7 +390,7 @@ Public Class SltDrmSp
 
         '　以下・・見出し・ストップボタンの設定
         '見出しフォント情報
-        LB1.Font = New Font(SBFONT, MidFSize, LB1.Font.Style)
+        LB1.Font = New Font(SBFONT, MidFSize, FontStyle.Regular)
         If 見出BOLD Then
             LB1.Font = New Font(SBFONT, LB1.Font.Size, LB1.Font.Style Or FontStyle.Bold)
         End If
@@ -424,7 +424,7 @@ Public Class SltDrmSp
         BOT1.Width = LB1.Width
         BOT1.Height = LB1.Height
         'ストップボタンのフォント情報
-        BOT1.Font = New Font(SBFONT, MidFSize, BOT1.Font.Style)
+        BOT1.Font = New Font(SBFONT, MidFSize, FontStyle.Regular)
         If SBBOLD Then
             BOT1.Font = New Font(SBFONT, MidFSize, BOT1.Font.Style Or FontStyle.Bold)
 

@@ -108,7 +108,9 @@ Public Class SltHyo
         Me.LB1.Visible = False
         Me.LB2.Visible = False
         Me.BackgroundImageLayout = ImageLayout.Stretch
-        Me.BackgroundImage = New Bitmap(Image.FromFile(A_main.AtaGam(W_no - 1)))
+        Using Pic As Image = Image.FromFile(A_main.AtaGam(W_no - 1))
+            Me.BackgroundImage = New Bitmap(Pic)
+        End Using
 
     End Sub
 
@@ -135,9 +137,8 @@ Public Class SltHyo
 
     Private Sub Gamset_TXT()
         Me.LB1.Visible = False
-        ' Each font is built from the current style, so the bold and italic lines only add flags
-        ' and never clear them.
-        Me.LB1.Font = New Font(A_main.アタリFONT, 10, Me.LB1.Font.Style)
+        ' Each font starts from the regular style, and the bold and italic lines add their flags.
+        Me.LB1.Font = New Font(A_main.アタリFONT, 10, FontStyle.Regular)
         If A_main.アタリBOLD Then
             Me.LB1.Font = New Font(A_main.アタリFONT, Me.LB1.Font.Size, Me.LB1.Font.Style Or FontStyle.Bold)
         End If
@@ -153,7 +154,7 @@ Public Class SltHyo
         ' Ranks 17 and 18 overwrite the font and colors just set for prizes, so this block has to
         ' stay after them.
         If 17 <= W_no And W_no <= 18 Then
-            Me.LB1.Font = New Font(A_main.ハズレFONT, 10, Me.LB1.Font.Style)
+            Me.LB1.Font = New Font(A_main.ハズレFONT, 10, FontStyle.Regular)
             If A_main.ハズレBOLD Then
                 Me.LB1.Font = New Font(A_main.ハズレFONT, Me.LB1.Font.Size, Me.LB1.Font.Style Or FontStyle.Bold)
             End If
@@ -226,7 +227,9 @@ Public Class SltHyo
         ' 1728 and 972.
         For i As Integer = 20 To 400 Step +2
 
+            Dim OldFont As Font = Me.LB1.Font
             Me.LB1.Font = New Font(Me.LB1.Font.Name, i, Me.LB1.Font.Style)
+            OldFont.Dispose()
             If Me.LB1.Width > 0.9 * A_main.GAM_W Then
                 Exit For
             End If

@@ -437,7 +437,7 @@ NextSub1:
         TY = (GAM_H - (W1 + W1 / 2)) / 2
         LB1.Left = GAM_W / 24
         LB1.Width = 22 * GAM_W / 24
-        LB1.Font = New System.Drawing.Font(SBFONT, TxtSize, LB1.Font.Style)
+        LB1.Font = New System.Drawing.Font(SBFONT, TxtSize, FontStyle.Regular)
         If 見出BOLD = True Then
             LB1.Font = New System.Drawing.Font(SBFONT, LB1.Font.Size, LB1.Font.Style Or FontStyle.Bold)
         End If
@@ -463,7 +463,7 @@ NextSub1:
         BOT1.Left = LB1.Left
         BOT1.Width = LB1.Width
         BOT1.Height = LB1.Height
-        BOT1.Font = New System.Drawing.Font(SBFONT, TxtSize, BOT1.Font.Style)
+        BOT1.Font = New System.Drawing.Font(SBFONT, TxtSize, FontStyle.Regular)
         If SBBOLD Then
             BOT1.Font = New System.Drawing.Font(SBFONT, TxtSize, BOT1.Font.Style Or FontStyle.Bold)
         End If
