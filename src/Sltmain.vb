@@ -3101,7 +3101,7 @@ FILE_ERR:
             LogRec.DR3 = Trim(Str(SD1))
             LogRec.DR4 = Trim(Str(SD2))
             LogRec.DR5 = Trim(Str(SD3))
-            LogRec.DR6 = Format(Now, "yy/MM/dd") & " " & Format(Now, "hh:mm:ss")
+            LogRec.DR6 = Format(Now, "yy/MM/dd") & " " & Format(Now, "HH:mm:ss")
             If REACH_STP = True Then
                 LogRec.DR7 = "R"
                 LogRec.DR8 = Trim(Str(StopPT))
