@@ -1,4 +1,4 @@
-''' <summary>Issue 5: the user's chance table and the dry run of the remaining draws.</summary>
+''' <summary>The user's chance table and the dry run of the remaining draws.</summary>
 Public Class ChanceTests
 
     Private Sub StockOf(ParamArray prizes As Long())

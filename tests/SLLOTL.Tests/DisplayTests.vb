@@ -1,4 +1,4 @@
-''' <summary>Issue 6: the settings screens of 設定２ store their groups, and their two refusals.</summary>
+''' <summary>The settings screens of 設定２ store their groups, and their two refusals.</summary>
 Public Class DisplayTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Issue 3: the reel from pictures, one draw's bookkeeping, the end of the stock.</summary>
+''' <summary>The reel from pictures, one draw's bookkeeping, the end of the stock.</summary>
 Public Class DrawTests
 
     Private ReadOnly Colors() As Color = {Color.Red, Color.Lime, Color.Blue, Color.Yellow}

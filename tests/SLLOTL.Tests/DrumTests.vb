@@ -1,4 +1,4 @@
-''' <summary>Issue 7: the drum size and speed screens, read back by the draw screen.</summary>
+''' <summary>The drum size and speed screens, read back by the draw screen.</summary>
 Public Class DrumTests
 
     Private Function Field(form As Object, name As String) As Object

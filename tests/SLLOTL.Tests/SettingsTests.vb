@@ -1,4 +1,4 @@
-''' <summary>Issue 9: the settings screens of 設定１ store their groups.</summary>
+''' <summary>The settings screens of 設定１ store their groups.</summary>
 Public Class SettingsTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Issue 2: the start, the machine code, the management files and the settings.</summary>
+''' <summary>The start, the machine code, the management files and the settings.</summary>
 Public Class StartTests
 
     <Fact>

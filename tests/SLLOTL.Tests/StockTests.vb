@@ -1,4 +1,4 @@
-''' <summary>Issue 4: 本数設定, 新規ゲーム's restart and 当選状況.</summary>
+''' <summary>本数設定, 新規ゲーム's restart and 当選状況.</summary>
 Public Class StockTests
 
     Private Function CountsForm(ParamArray prizes As Integer()) As S_rnd1

@@ -1,4 +1,4 @@
-''' <summary>Issue 8: the draw log's list and the factory reset.</summary>
+''' <summary>The draw log's list and the factory reset.</summary>
 Public Class ToolTests
 
     <Fact>
