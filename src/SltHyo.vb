@@ -68,8 +68,7 @@ Public Class SltHyo
 
 
     Private Sub Gamen_Set()
-        Dim a, b, c As Single
-        c = A_main.GAM_H / A_main.GAM_W
+        Dim b As Single
 
         If A_main.KEY説明 Then
             b = Sltmain.BOT1.Font.Size / 5

@@ -388,9 +388,7 @@ NextSub1:
         Dim W1 As Integer
         Dim TY As Integer
         Dim DrmBackMergin As Single
-        Dim BackTP As Integer
         Dim BackLFT As Integer
-        Dim DRMKAZU As Integer
         Dim DRMH As Single
         Dim DRMN As Single
         Dim ratio As Double
@@ -1495,7 +1493,6 @@ IMG_ERR:
         Loop
     End Sub
     Private Sub DRM_RCHSTP2A()
-        Dim shot As Long
         Dim shot3 As Long
         Dim DrmMov As Long
         DrmActLevel = 19
@@ -1606,10 +1603,8 @@ IMG_ERR:
     ''' restored from PreSD1 to PreSD3.
     ''' </summary>
     Private Sub DRM_RCHSTP7()
-        Dim shot As Long
         Dim shot3 As Long
         Dim SDwork As Integer
-        Dim DmChange1 As Boolean
         Dim DmChange2 As Boolean
         Dim dum As Long
         Dim PridrmAct As Integer
@@ -1764,14 +1759,9 @@ NextFor:
     ''' equal to it at the end.
     ''' </summary>
     Private Sub DRM_RCHSTP8()
-        Dim shot As Long
         Dim shot3 As Long
-        Dim SDwork As Integer
-        Dim DmChange1 As Boolean
-        Dim DmChange2 As Boolean
         Dim dum As Long
         Dim PridrmAct As Integer
-        Dim RevRol As Boolean
         Randomize()
         Waku_STP()
         dum = TMwaitMM(1000)
@@ -1840,7 +1830,6 @@ NextFor:
     ''' the SD3 set in DRM_Start.
     ''' </summary>
     Private Sub DRM_RCHSTP3()
-        Dim shot As Long
         Dim shot3 As Long
         Dim DrmMov As Long
         DrmActLevel = 19
@@ -1963,12 +1952,10 @@ NextFor:
     ''' below, and Drm_suu wraps to 1 above. Patterns 15 and 16 stop it on SD3 instead.
     ''' </summary>
     Private Sub DRM_RCHSTP4PRE()
-        Dim shot As Long
         Dim shot3 As Long
 
         DrmActLevel = 50
         Dim SDwork As Integer
-        Dim RevRol As Boolean
         Dim dum As Long
         Randomize()
 
@@ -2065,7 +2052,6 @@ NextFor:
     ''' SD3 and ends the effect.
     ''' </summary>
     Private Sub DRM_RCHSTP4()
-        Dim shot As Long
         Dim shot3 As Long
         Dim SDwork As Integer
         Dim DmChange1 As Boolean
@@ -2208,7 +2194,6 @@ NextFor:
    ''' alternates between SD2 and SDwork on each pass.
    ''' </summary>
    Private Sub DRM_RCHSTP5()
-        Dim shot As Long
         Dim shot3 As Long
         Dim SDwork As Integer
         Dim DmChange1 As Boolean
@@ -2351,7 +2336,6 @@ NextFor:
     ''' </summary>
     Private Sub DRM_RCHSTP6()
         Randomize()
-        Dim shot As Long
         Dim shot3 As Long
         Dim SDwork As Integer
 
@@ -2623,7 +2607,6 @@ NextFor:
     End Sub
     Private Function Zan_Atari(DM As String) As Boolean
         Dim ZARE As Boolean
-        Dim HON As Boolean
         Dim LP_CNT As Integer
         ZARE = True
 
@@ -2653,7 +2636,6 @@ NextFor:
     Private Function CHECK_END(DM As String) As Boolean
         Dim T_END As Boolean
         Dim TOT As Long
-        Dim TOT3 As Long
         Dim LP_CNT As Integer
         Dim dum As Long
         TOT = 0
@@ -2689,7 +2671,6 @@ NextFor:
     ''' </summary>
     Friend Sub 確率調整()
         Dim LP_CNT As Integer        'ループカウンタ
-        Dim KAK_VAL As Single       '確率計算値
         Dim nowSec As Long
         Dim Kaku1Num As Integer
         Dim X_Atari As Boolean
@@ -2809,9 +2790,7 @@ NextFor:
     ''' the forced prize and the miss count are updated.
     ''' </summary>
     Private Sub 確率調整_R1()
-        Dim CK_FL As Boolean        '抽選フラグ
         Dim LP_CNT As Integer        'ループカウンタ
-        Dim KAK_VAL As Single       '確率計算値
         Dim nowSec As Long
         Dim Kaku1Num As Integer
         Dim X_Atari As Boolean

@@ -23,7 +23,6 @@ Public Class Sltmenu
 
     Private Sub Sltmenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim WrkStr As String
         Dim RtCod As Long
         Dim PreWrk As String
         Dim RtnCV As Boolean
