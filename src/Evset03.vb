@@ -6,7 +6,7 @@ Public Class Evset03
     End Sub
 
     Private Sub CmdUpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdUpd.Click
-        If MsgBox("新しいゲームを始めますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "新規ゲーム") <> vbYes Then Exit Sub
+        If MsgBox("新しいゲームを始めますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "新規ゲーム") <> vbYes Then Exit Sub
         Try
             A_main.RndSetRead()
             A_main.RndDataInit()

@@ -68,7 +68,7 @@ Public Class S_rnd1
             MsgBox(msg, MsgBoxStyle.Exclamation, "本数設定")
             Exit Sub
         End If
-        If MsgBox("本数を登録しますか？" & vbCrLf & "当選の記録と抽選ログは消えます。", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "確認") <> vbYes Then Exit Sub
+        If MsgBox("本数を登録しますか？" & vbCrLf & "当選の記録と抽選ログは消えます。", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "確認") <> vbYes Then Exit Sub
         HonSet()
         MsgBox("登録しました。")
         Me.Close()

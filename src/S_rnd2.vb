@@ -35,7 +35,7 @@ Public Class S_rnd2
     End Sub
 
     Private Sub LST1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LST1.SelectedIndexChanged
-        If LST1.SelectedIndex >= 0 Then NUM1.Value = CDec(A_main.KAK_P2(LST1.SelectedIndex))
+        If LST1.SelectedIndex >= 0 Then NUM1.Value = A_main.KAK_P2(LST1.SelectedIndex)
     End Sub
 
     Private Sub NUM1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUM1.ValueChanged
@@ -63,7 +63,7 @@ Public Class S_rnd2
             MsgBox(msg, MsgBoxStyle.Exclamation, "確率調整")
             Exit Sub
         End If
-        If MsgBox("確率を登録しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "確認") <> vbYes Then Exit Sub
+        If MsgBox("確率を登録しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "確認") <> vbYes Then Exit Sub
         KakSet()
         MsgBox("登録しました。")
         Me.Close()

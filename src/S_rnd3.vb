@@ -57,7 +57,7 @@ Public Class S_rnd3
     End Sub
 
     Private Sub CmdUpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdUpd.Click
-        If MsgBox("リールを作成しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "確認") <> vbYes Then Exit Sub
+        If MsgBox("リールを作成しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "確認") <> vbYes Then Exit Sub
         If ReelUpd() Then Me.Close()
     End Sub
 

@@ -9,12 +9,12 @@ Public Class S_rnd4
         A_kankyou.KanRead1()
         CMB1.Items.AddRange({"なし", "右ボタンで解除", "中ボタンで解除"})
         CMB2.Items.AddRange({"左ボタン", "右ボタン", "Enter / Space"})
-        NUM1.Value = CDec(A_main.停止時間)
-        NUM2.Value = CDec(A_main.リーチ時間)
+        NUM1.Value = A_main.停止時間
+        NUM2.Value = A_main.リーチ時間
         NUM3.Value = A_main.リーチ確率
         NUM4.Value = A_main.動作間隔
-        NUM5.Value = CDec(A_main.アタリ静止時間)
-        NUM6.Value = CDec(A_main.ハズレ静止時間)
+        NUM5.Value = A_main.アタリ静止時間
+        NUM6.Value = A_main.ハズレ静止時間
         NUM7.Value = A_main.ReachCut
         CHK1.Checked = A_main.ストップ使用
         CHK2.Checked = A_main.マウス使用
@@ -42,7 +42,7 @@ Public Class S_rnd4
     End Sub
 
     Private Sub CmdUpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdUpd.Click
-        If MsgBox("設定を登録しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "確認") <> vbYes Then Exit Sub
+        If MsgBox("設定を登録しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "確認") <> vbYes Then Exit Sub
         DosaSet()
         MsgBox("登録しました。")
         Me.Close()

@@ -62,7 +62,7 @@ Public Class S_sp1
             MsgBox(msg, MsgBoxStyle.Exclamation, "表示テキスト")
             Exit Sub
         End If
-        If MsgBox("設定を登録しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "確認") <> vbYes Then Exit Sub
+        If MsgBox("設定を登録しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "確認") <> vbYes Then Exit Sub
         TxtSet()
         MsgBox("登録しました。")
         Me.Close()

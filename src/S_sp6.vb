@@ -87,7 +87,7 @@ Public Class S_sp6
             MsgBox(msg, MsgBoxStyle.Exclamation, "効果")
             Exit Sub
         End If
-        If MsgBox("設定を登録しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "確認") <> vbYes Then Exit Sub
+        If MsgBox("設定を登録しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "確認") <> vbYes Then Exit Sub
         EffSet()
         MsgBox("登録しました。")
         Me.Close()

@@ -12,8 +12,8 @@ Public Class S_sp9
         Dim MaxH As Integer
         ' Cap so that three drums fit across the screen and one and a half drum heights fit down
         ' it; e.g. 1024×768 gives min(341, 512) = 341.
-        MaxW = CInt(A_main.GAM_W / 3)
-        MaxH = CInt(A_main.GAM_H / 1.5)
+        MaxW = A_main.GAM_W / 3
+        MaxH = A_main.GAM_H / 1.5
         If MaxW < MaxH Then
             Nmax = MaxW
         Else
@@ -241,7 +241,7 @@ Public Class S_sp9
 
         Dim bResult As Long
 
-        bResult = MsgBox("設定を登録しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "確認")
+        bResult = MsgBox("設定を登録しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "確認")
         If bResult <> vbYes Then Exit Sub
         '最後に画像の自動関連
         up_data()
@@ -249,7 +249,7 @@ Public Class S_sp9
 
         If A_main.DRM_H <> PreDrm_H Then
             bResult = MsgBox("ドラムサイズが変更になりました。(" & PreDrm_H & "→" & A_main.DRM_H & "DOT)" + _
-                             vbCrLf & "リールを再作成します。", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Information, MsgBoxStyle), "リールの作成")
+                             vbCrLf & "リールを再作成します。", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "リールの作成")
             ' Set before ShowDialog, which blocks until S_rnd3 closes.
             A_main.DrmSizeCHG = True
             S_rnd3.ShowDialog()

@@ -14,9 +14,9 @@ Public Class S_spa
         NUN1.Value = A_main.回転間隔1
         NUN2.Value = A_main.回転間隔2
         NUN3.Value = A_main.回転間隔3
-        NUN4.Value = CDec(A_main.最高速度1)
-        NUN5.Value = CDec(A_main.最高速度2)
-        NUN6.Value = CDec(A_main.最高速度3)
+        NUN4.Value = A_main.最高速度1
+        NUN5.Value = A_main.最高速度2
+        NUN6.Value = A_main.最高速度3
     End Sub
 
     Private Sub SpaPut()
@@ -63,7 +63,7 @@ Public Class S_spa
     End Sub
 
     Private Sub CmdUpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdUpd.Click
-        If MsgBox("設定を登録しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "確認") <> vbYes Then Exit Sub
+        If MsgBox("設定を登録しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "確認") <> vbYes Then Exit Sub
         SpaSet()
         MsgBox("登録しました。")
         Me.Close()

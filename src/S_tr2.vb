@@ -31,7 +31,7 @@ Public Class S_tr2
         Next
         Try
             For n As Long = first + 1 To A_main.ZENSUU
-                Dim before() As Long = CType(A_main.ATASUU.Clone(), Long())
+                Dim before() As Long = A_main.ATASUU.Clone()
                 draw.確率調整()
                 draw.確率変更計算()
                 Dim won As Integer = 16

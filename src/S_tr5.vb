@@ -16,7 +16,7 @@ Public Class S_tr5
     End Sub
 
     Private Sub CmdUpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdUpd.Click
-        If MsgBox("設定を初期化しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, MsgBoxStyle), "設定初期化") <> vbYes Then Exit Sub
+        If MsgBox("設定を初期化しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, "設定初期化") <> vbYes Then Exit Sub
         FactoryReset()
         MsgBox("設定を初期化しました。" & vbCrLf & "プログラムを終了します。", MsgBoxStyle.Information, "設定初期化")
         Me.Close()

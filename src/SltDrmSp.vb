@@ -801,7 +801,7 @@ EROEND:
                 Case 28
                     Exit Do
             End Select
-            NTop1 = CLng(NTop1 - (NTopAdd1))
+            NTop1 = NTop1 - NTopAdd1
             ' Only reel 1's wraps are counted. Stopping is requested after exactly RollMax full
             ' turns.
             If NTop1 < -(HeGK) Then
@@ -809,11 +809,11 @@ EROEND:
                 RollCnt = RollCnt + 1
                 If RollCnt = RollMax Then DRMSTP = True
             End If
-            NTop2 = CLng(NTop2 - (NTopAdd2))
+            NTop2 = NTop2 - NTopAdd2
             If NTop2 < -(HeGK) Then
                 NTop2 = NTop2 + HeGK
             End If
-            NTop3 = CLng(NTop3 - (NTopAdd3))
+            NTop3 = NTop3 - NTopAdd3
             If NTop3 < -(HeGK) Then
                 NTop3 = NTop3 + HeGK
             End If
@@ -1169,18 +1169,18 @@ EROEND:
                     End If
 
             End Select
-            NTop1 = CLng(NTop1 - (NTopAdd1))
+            NTop1 = NTop1 - NTopAdd1
             If NTop1 < -(HeGK) Then
                 NTop1 = NTop1 + HeGK
                 RollCnt = RollCnt + 1
                 ' Stopping is requested only after more than twice RollMax turns of reel 1.
                 If RollCnt > (2 * RollMax) Then DRMSTP = True
             End If
-            NTop2 = CLng(NTop2 - (NTopAdd2))
+            NTop2 = NTop2 - NTopAdd2
             If NTop2 < -(HeGK) Then
                 NTop2 = NTop2 + HeGK
             End If
-            NTop3 = CLng(NTop3 - (NTopAdd3))
+            NTop3 = NTop3 - NTopAdd3
             If NTop3 < -(HeGK) Then
                 NTop3 = NTop3 + HeGK
             End If
@@ -1207,7 +1207,7 @@ EROEND:
         Dim SABUN As Long
         ' This removes the quarter-symbol margin so that the value can be compared with Hdat, and
         ' wraps it back into the cycle if it falls below -HeGK.
-        DL1 = CLng(N1 - HeSig / 4)
+        DL1 = N1 - HeSig / 4
         If DL1 < -(HeGK) Then DL1 = DL1 + HeGK
         If FL1 = 0 Then
             SABUN = -Hdat(P1) + DL1
