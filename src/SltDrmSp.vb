@@ -125,8 +125,7 @@ Public Class SltDrmSp
     Dim DRMG(2) As PictureBox
 
     Private Sub SltDrmSp_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If Not (音使用) Then
-        Else
+        If 音使用 Then
             SndSTP()
         End If
         If Not (マウス使用) Then
@@ -140,9 +139,9 @@ Public Class SltDrmSp
     Private Sub SltDrmSp_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.Escape) Then
             If DrmTstMode >= 2 Then
-                Dim iRet As Long = MsgBox("テストを中止します！", MsgBoxStyle.Information, "中断")
+                MsgBox("テストを中止します！", MsgBoxStyle.Information, "中断")
             Else
-                Dim iRet As Long = MsgBox("自動設定を中止します！", MsgBoxStyle.Information, "中断")
+                MsgBox("自動設定を中止します！", MsgBoxStyle.Information, "中断")
 
             End If
             ' The spin loops check FcEnd on every tick and leave at once, and DRM_Start then
@@ -165,11 +164,11 @@ Public Class SltDrmSp
 
         ' Showing and then hiding again leaves the display count unchanged. Only the next call
         ' hides the cursor.
-        Dim iRet As Long = ShowCursor(-1)
-        iRet = ShowCursor(0)
+        ShowCursor(-1)
+        ShowCursor(0)
         ' マウス非表示対応
         If Not (マウス使用) Then
-            iRet = ShowCursor(False)
+            ShowCursor(False)
         End If
 
         Try
@@ -213,7 +212,7 @@ Public Class SltDrmSp
             ' the Catch below before the Dir check runs.
             dDRM_LEN = FileLen(My.Application.Info.DirectoryPath + "\drmwork.bmp")
             If Dir(My.Application.Info.DirectoryPath + "\drmwork.bmp") <> "drmwork.bmp" Then
-                Dim iRet2 As Long = MsgBox("ドラム画像がセットされていません！", MsgBoxStyle.Critical)
+                MsgBox("ドラム画像がセットされていません！", MsgBoxStyle.Critical)
                 FcEnd = True
             End If
 
@@ -320,7 +319,7 @@ Public Class SltDrmSp
                 LHYO3.Visible = False
             End If
         Catch ex As Exception
-            Dim iRet3 As Long = MsgBox(ex.Message, MsgBoxStyle.Exclamation, "LOAD ERR")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "LOAD ERR")
         End Try
     End Sub
     Private Sub Data_Init()
@@ -625,7 +624,7 @@ Public Class SltDrmSp
 
         Exit Sub
 EROEND:
-        Dim iRet As Long = MsgBox("ドラムデータ異常です。" + vbCrLf + "ドラムデータを再登録してください。", MsgBoxStyle.Exclamation)
+        MsgBox("ドラムデータ異常です。" + vbCrLf + "ドラムデータを再登録してください。", MsgBoxStyle.Exclamation)
         End
     End Sub
     Private Sub DrmMovAct()
@@ -852,12 +851,12 @@ EROEND:
                 RollCKL = True
                 If RollCKL And RollCKH Then
                     RollOk = True
-                    Dim iRet5 As Long = MsgBox("ドラム回転スピードを設定しました。", MsgBoxStyle.Information, "自動設定OK")
+                    MsgBox("ドラム回転スピードを設定しました。", MsgBoxStyle.Information, "自動設定OK")
                     Exit Sub
                 End If
             Else
                 ' The fastest level is still too slow, so the search stops here.
-                Dim iRet4 As Long = MsgBox("自動設定できませんでした！" & vbCrLf & "設定2-ドラムスピードでマニュアルで設定してください。", MsgBoxStyle.Information, "自動設定の範囲外")
+                MsgBox("自動設定できませんでした！" & vbCrLf & "設定2-ドラムスピードでマニュアルで設定してください。", MsgBoxStyle.Information, "自動設定の範囲外")
                 FcEnd = True
                 Exit Sub
             End If
@@ -872,11 +871,11 @@ EROEND:
                 RollCKH = True
                 If RollCKL And RollCKH Then
                     RollOk = True
-                    Dim iRet5 As Long = MsgBox("ドラム回転スピードを設定しました。", MsgBoxStyle.Information, "自動設定OK")
+                    MsgBox("ドラム回転スピードを設定しました。", MsgBoxStyle.Information, "自動設定OK")
                     Exit Sub
                 End If
             Else
-                Dim iRet4 As Long = MsgBox("自動設定できませんでした。" & vbCrLf & "設定２－ドラムサイズ・位置/設定２－ドラムスピードで" & vbCrLf & "マニュアルで設定してください。", MsgBoxStyle.Information, "自動設定の範囲外")
+                MsgBox("自動設定できませんでした。" & vbCrLf & "設定２－ドラムサイズ・位置/設定２－ドラムスピードで" & vbCrLf & "マニュアルで設定してください。", MsgBoxStyle.Information, "自動設定の範囲外")
                 FcEnd = True
             End If
         End If
@@ -884,7 +883,7 @@ EROEND:
         ' MainRoll runs another measurement.
         If ((Rolltm - 0.1) <= 0.03) And ((Rolltm - 0.1) >= -0.04) Then
             RollOk = True
-            Dim iRet4 As Long = MsgBox("ドラム回転スピードを設定しました。", MsgBoxStyle.Information, "自動設定OK")
+            MsgBox("ドラム回転スピードを設定しました。", MsgBoxStyle.Information, "自動設定OK")
         End If
 
     End Sub
@@ -1285,7 +1284,7 @@ EROEND:
             If DrmTstMode >= 2 Then
                 ' In test modes the final positions stay on screen for 2 seconds before the form
                 ' closes.
-                Dim iRet4 As Long = TMwaitMM(2000)
+                TMwaitMM(2000)
             End If
 
             ' After a level change RollOk stays False and MainRoll measures again on this screen,
@@ -1406,7 +1405,7 @@ EROEND:
     ''' Redraws the frame in ドラム枠色 after any repaint, because frames drawn with CreateGraphics are
     ''' erased when the form repaints.
     ''' </summary>
-    Private Sub Sltmain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub SltDrmSp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim WakuPen As System.Drawing.Pen
 
 
